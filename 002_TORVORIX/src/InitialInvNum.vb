@@ -1,0 +1,52 @@
+Public Class InitialInvNum
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    ''' <summary>
+    ''' Stores a voided placeholder order just below the entered number before the dialog closes.
+    ''' </summary>
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        ' Only empty text is caught here; non-numeric or out-of-range text makes the conversion
+        ' below throw.
+        If txtInvNum.Text = "" Then
+            MessageBox.Show("You must enter a valid invoice number")
+            txtInvNum.Select()
+        Else
+            Try
+                'Trying to open
+                intTransId = Convert.ToInt32(txtInvNum.Text)
+
+                dbconn.Open()
+                ' The placeholder sits one below the entered number: entering 1000 stores Order_Id
+                ' 999.
+                Dim DbCmd As New OleDb.OleDbCommand("INSERT INTO tblOrders (Order_Id, AccountNum) VALUES ('" & (intTransId - 1) & "','InitialInvoice')", dbconn)
+                Dim Reader As OleDb.OleDbDataReader = DbCmd.ExecuteScalar
+                DbCmd.Dispose()
+                DbCmd.CommandText = "UPDATE tblOrders SET Voided = true WHERE Order_Id = '" & (intTransId - 1) & "'"
+                DbCmd.Connection = dbconn
+                DbReader = DbCmd.ExecuteScalar
+                dbconn.Close()
+                Me.Close()
+            Catch ex As Exception
+                dbconn.Close()
+                MessageBox.Show("Problem acessing the database.  Please contact technical support with the following message" & vbCrLf & vbCrLf & ex.Message)
+                dbconn.Open()
+                ' Any failure, including bad input, clears CoSet and exits the app.
+                Dim dbCmd As New OleDb.OleDbCommand("UPDATE tblSettings SET CoSet = No", dbconn)
+                Dim dbReader As OleDb.OleDbDataReader = dbCmd.ExecuteScalar
+                dbCmd.Dispose()
+                dbconn.Close()
+                Application.Exit()
+            End Try
+        End If
+        dbconn.Close()
+    End Sub
+End Class
