@@ -16,7 +16,7 @@ Public Class CheckUpddates
             Dim current As Double
             Dim actual As Double
 
-            cn = New SqlConnection("Data Source=mssql09.discountasp.net;Initial Catalog=DB_127627;User ID=YOUR_USER_ID;Password=YOUR_PASSWORD")
+            cn = New SqlConnection(System.Configuration.ConfigurationManager.ConnectionStrings("UpdateServer").ConnectionString)
             cmd = New SqlCommand("SELECT * FROM DB_127627.dbo.Software WHERE Product = @Product AND Version = @Version")
             cmd.Parameters.AddWithValue("@Product", If(Product, String.Empty))
             cmd.Parameters.AddWithValue("@Version", If(Version, String.Empty))

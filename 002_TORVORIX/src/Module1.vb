@@ -7,7 +7,7 @@ Imports CheckUpdates
 
 Module Module1
     Public dbconn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\pos.mdb")
-    Public SqlConn As New SqlConnection("Data Source=mssql09.discountasp.net;Initial Catalog=DB_127627;User ID=YOUR_USER_ID;Password=YOUR_PASSWORD")
+    Public SqlConn As New SqlConnection(System.Configuration.ConfigurationManager.ConnectionStrings("UpdateServer").ConnectionString)
     Public DbCommand As New OleDbCommand
     Public SqlCommand As New SqlCommand
     Public DbReader As OleDbDataReader

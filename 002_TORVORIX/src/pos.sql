@@ -1,0 +1,12 @@
+CREATE TABLE tblSettings (CoName TEXT, ReceiptPrinter TEXT, InvCopy INTEGER, TaxRate VARCHAR, CoSet YESNO, SelVendor YESNO, SelCategory YESNO, SelDepartment YESNO);
+INSERT INTO tblSettings VALUES ('', 'ReceiptPrinter', 1, '0', 0, 1, 1, 1);
+CREATE TABLE tblEmployee (EmpId TEXT, Password TEXT, Name TEXT, Level INTEGER);
+INSERT INTO tblEmployee VALUES ('admin', 'admin', 'Administrator', 3);
+CREATE TABLE tblRegister (Id INTEGER, ProdCode TEXT, RegCode TEXT);
+CREATE TABLE tblCategory (Category TEXT);
+CREATE TABLE tblDepartment (Department TEXT);
+CREATE TABLE tblVendor (VendorID TEXT, VName TEXT, Address TEXT, Address2 TEXT, City TEXT, State TEXT, Zip TEXT, Phone TEXT, Fax TEXT, Email TEXT, Contact TEXT, CreditLine TEXT, AccountNum TEXT);
+CREATE TABLE tblProduct (ProdId TEXT, Category TEXT, Description TEXT, Description2 TEXT, Cost MONEY, Price MONEY, Department TEXT, Qty INTEGER, Taxable INTEGER, VendorID TEXT, Notes TEXT);
+CREATE TABLE tblCustomer (AccountNum TEXT, Name TEXT, Address TEXT, Address2 TEXT, City TEXT, State TEXT, Zip TEXT, Phone TEXT, Phone2 TEXT, Email TEXT, TaxId TEXT, Taxable INTEGER, AvailableCredit MONEY);
+CREATE TABLE tblOrders (Order_Id INTEGER, AccountNum TEXT, Total MONEY, PmtType TEXT, AuthNumber TEXT, EmpId TEXT, Timestamp DATETIME, MonthName TEXT, Mo INTEGER, Yr INTEGER, Voided YESNO DEFAULT 0);
+CREATE TABLE tblOrderDetails (Order_Id INTEGER, ProdId TEXT, Description TEXT, QtyOrdered INTEGER, SalesPrice MONEY, ExtPrice MONEY, Customer TEXT);
