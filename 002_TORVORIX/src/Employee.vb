@@ -74,6 +74,8 @@ Public Class Employee
                 'Check if employee is an admin
                 If chkAdmin.CheckState = CheckState.Checked Then
                     intNewEmpLevel = 3
+                Else
+                    intNewEmpLevel = 1
                 End If
                 Try
                     dbconn.Open()
@@ -160,6 +162,8 @@ Public Class Employee
         'Check if employee is an admin
         If chkAdmin.CheckState = CheckState.Checked Then
             intNewEmpLevel = 3
+        Else
+            intNewEmpLevel = 1
         End If
         Try
             dbconn.Open()

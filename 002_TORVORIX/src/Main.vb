@@ -269,6 +269,9 @@ Partial Public Class Main
     Private Sub mnuFindItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFindItem.Click
         Dim frmFindItem As New FindItem
         frmFindItem.ShowDialog(Me)
+        ' Mono disables this form while FindItem is open, so FindItem's click on Add Item is lost
+        ' there; the item it wrote into txtItemNum is added here.
+        If txtItemNum.Text <> "" Then btnAddItem.PerformClick()
     End Sub
 
     Private Sub mnuSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSettings.Click

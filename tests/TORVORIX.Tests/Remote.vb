@@ -29,10 +29,10 @@ Public Module Remote
         info.RedirectStandardError = True
         info.EnvironmentVariables("LANG") = "en_US.UTF-8"
         Using p As Process = Process.Start(info)
+            Dim output = p.StandardOutput.ReadToEndAsync()
             Dim errors = p.StandardError.ReadToEndAsync()
-            Dim output As String = p.StandardOutput.ReadToEnd()
-            If Not p.WaitForExit(180000) Then p.Kill()
-            Return output & errors.Result
+            If Not p.WaitForExit(120000) Then p.Kill()
+            Return output.Result & errors.Result
         End Using
     End Function
 

@@ -10,11 +10,12 @@ Public Module Ui
     ''' <summary>Text of every message box shown, in order.</summary>
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly Answers As New Queue(Of String)
-    Private ReadOnly Pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly Pending As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private ReadOnly Handled As New HashSet(Of Form)
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private UiThread As Thread
     Private WithEvents Ticker As System.Windows.Forms.Timer
+    Private Failure As Exception
 
     ''' <summary>The button text to click on the next message box; without one, OK, else No.</summary>
     Public Sub Answer(ByVal ParamArray buttons() As String)
@@ -28,7 +29,14 @@ Public Module Ui
     ''' <summary>What to do with the next form of type T once it is open.</summary>
     Public Sub OnForm(Of T As Form)(ByVal act As Action(Of T))
         SyncLock Pending
-            Pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) act(CType(f, T))))
+            Pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) act(CType(f, T))))
+        End SyncLock
+    End Sub
+
+    ''' <summary>What to do with the next dialog of this title (the file dialogs) once it is open.</summary>
+    Public Sub OnDialog(ByVal title As String, ByVal act As Action(Of Form))
+        SyncLock Pending
+            Pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) f.Text = title, act))
         End SyncLock
     End Sub
 
@@ -67,6 +75,8 @@ Public Module Ui
         SyncLock Pending
             Pending.Clear()
         End SyncLock
+        If err Is Nothing Then err = Failure
+        Failure = Nothing
         If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
     End Sub
 
@@ -95,6 +105,7 @@ Public Module Ui
             If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                 Handled.Add(f)
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
+                Console.WriteLine("Message: " & Messages(Messages.Count - 1))
                 Dim button As String = Nothing
                 SyncLock Answers
                     If Answers.Count > 0 Then button = Answers.Dequeue()
@@ -107,7 +118,7 @@ Public Module Ui
             End If
             Dim act As Action(Of Form) = Nothing
             SyncLock Pending
-                Dim i As Integer = Pending.FindIndex(Function(p) p.Key.IsInstanceOfType(f))
+                Dim i As Integer = Pending.FindIndex(Function(p) p.Key(f))
                 If i >= 0 Then
                     act = Pending(i).Value
                     Pending.RemoveAt(i)
@@ -115,7 +126,17 @@ Public Module Ui
             End SyncLock
             If act IsNot Nothing Then
                 Handled.Add(f)
-                act(f)
+                ' Run from the message queue, not inside Tick: the timer doesn't tick again while
+                ' its handler runs, and the action may open a message box of its own.
+                Dim target As Form = f
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    Try
+                                                        act(target)
+                                                    Catch ex As Exception
+                                                        If Failure Is Nothing Then Failure = ex
+                                                        target.Close()
+                                                    End Try
+                                                End Sub))
             End If
         Next
     End Sub
