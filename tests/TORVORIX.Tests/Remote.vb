@@ -11,13 +11,17 @@ Imports System.Runtime.CompilerServices
 Public Module Remote
     ''' <summary>In the test host: runs the calling test in the program's folder and returns True. There: resets the database and returns False.</summary>
     Public Function Elsewhere(ByVal test As Object, <CallerMemberName> Optional ByVal name As String = "") As Boolean
-        If Application.StartupPath.TrimEnd("/"c) <> AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) Then
+        If InTestHost() Then
             Dim output As String = Start(test.GetType().FullName & " " & name)
             If Not output.Contains("PASSED") Then Throw New Xunit.Sdk.XunitException(output)
             Return True
         End If
         Ui.Run(AddressOf Db.Reset)
         Return False
+    End Function
+
+    Public Function InTestHost() As Boolean
+        Return Application.StartupPath.TrimEnd("/"c) <> AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
     End Function
 
     ''' <summary>Starts this assembly under Mono in the program's folder and returns all it printed.</summary>
