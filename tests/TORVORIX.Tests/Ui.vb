@@ -94,7 +94,8 @@ Public Module Ui
     ''' <summary>Fills a file dialog's name box and accepts it.</summary>
     Public Sub ChooseFile(ByVal f As Form, ByVal path As String)
         For Each c As Control In f.Controls
-            If TypeOf c Is ComboBox AndAlso c.GetType() Is GetType(ComboBox) AndAlso c.Text <> "" Then c.Text = path
+            ' The name box is the one editable ComboBox; the type and folder lists are drop-down lists.
+            If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = path
         Next
         Click(f, If(f.Text = "Open", "Open", "Save"))
     End Sub
