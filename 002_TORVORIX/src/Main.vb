@@ -239,7 +239,7 @@ Partial Public Class Main
         Me.Close()
     End Sub
 
-    Private Sub mnuData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCategories.Click, mnuDepartments.Click, mnuVendors.Click, mnuInventory.Click, mnuAddItem.Click, mnuEmployees.Click, mnuPriceCheck.Click, mnuRegister.Click
+    Private Sub mnuOpenForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCategories.Click, mnuDepartments.Click, mnuVendors.Click, mnuInventory.Click, mnuAddItem.Click, mnuEmployees.Click, mnuPriceCheck.Click, mnuRegister.Click
         Dim frm As Form
         If sender Is mnuCategories Then
             frm = New Categories
