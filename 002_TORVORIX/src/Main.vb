@@ -279,7 +279,6 @@ Partial Public Class Main
         frmSettings.ShowDialog()
         ' The first save asks for the starting invoice number.
         lblTransNum.Text = Convert.ToString(intTransId)
-        UpdateTotal()
     End Sub
 
     Private Sub mnuSalesReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDaySales.Click, mnuWeekSales.Click, mnuMonthSales.Click, mnuYearSales.Click, mnuCustDaySales.Click, mnuCustWeekSales.Click, mnuCustMonthSales.Click, mnuCustYearSales.Click
