@@ -317,6 +317,7 @@ Partial Public Class Main
     Private Sub mnuBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBackup.Click
         Dim dlgSave As New SaveFileDialog
         dlgSave.FileName = "pos_backup.mdb"
+        dlgSave.InitialDirectory = Application.StartupPath
         If dlgSave.ShowDialog() = DialogResult.OK Then
             Try
                 dbconn.Close()
@@ -330,6 +331,7 @@ Partial Public Class Main
 
     Private Sub mnuRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRestore.Click
         Dim dlgOpen As New OpenFileDialog
+        dlgOpen.InitialDirectory = Application.StartupPath
         If dlgOpen.ShowDialog() = DialogResult.OK Then
             If MessageBox.Show("Restoring replaces all current data with the backup.  Continue?", "Restore Database", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 Try
