@@ -43,6 +43,7 @@ Public Class Checkout
                 blnTransComplete = True
                 TransChange = New TransChange
                 TransChange.ShowDialog()
+                TransChange.Dispose()
                 ' ShowDialog blocks, so this form closes only after TransChange is dismissed.
                 Me.Close()
             End If
@@ -70,10 +71,12 @@ Public Class Checkout
                 If strPmtMethod = "Credit" Then
                     Dim CreditAuthCode As New CreditAuthCode
                     CreditAuthCode.ShowDialog()
+                    CreditAuthCode.Dispose()
                 End If
 
                 TransChange = New TransChange
                 TransChange.ShowDialog()
+                TransChange.Dispose()
                 Me.Close()
             End If
         End If
@@ -101,11 +104,13 @@ Public Class Checkout
                     ' The authorization code dialog is shown before TransChange.
                     Dim CreditAuthCode As New CreditAuthCode
                     CreditAuthCode.ShowDialog()
+                    CreditAuthCode.Dispose()
 
                 End If
 
                 TransChange = New TransChange
                 TransChange.ShowDialog()
+                TransChange.Dispose()
                 Me.Close()
             End If
         End If
@@ -131,10 +136,12 @@ Public Class Checkout
                 If strPmtMethod = "Credit" Then
                     Dim CreditAuthCode As New CreditAuthCode
                     CreditAuthCode.ShowDialog()
+                    CreditAuthCode.Dispose()
 
                 End If
                 TransChange = New TransChange
                 TransChange.ShowDialog()
+                TransChange.Dispose()
                 Me.Close()
             End If
         End If
@@ -160,11 +167,13 @@ Public Class Checkout
                 If strPmtMethod = "Credit" Then
                     Dim CreditAuthCode As New CreditAuthCode
                     CreditAuthCode.ShowDialog()
+                    CreditAuthCode.Dispose()
 
                 End If
 
                 TransChange = New TransChange
                 TransChange.ShowDialog()
+                TransChange.Dispose()
                 Me.Close()
             End If
 
@@ -190,11 +199,13 @@ Public Class Checkout
                 If strPmtMethod = "Credit" Then
                     Dim CreditAuthCode As New CreditAuthCode
                     CreditAuthCode.ShowDialog()
+                    CreditAuthCode.Dispose()
 
                 End If
 
                 TransChange = New TransChange
                 TransChange.ShowDialog()
+                TransChange.Dispose()
                 Me.Close()
             End If
         End If
@@ -272,6 +283,7 @@ Public Class Checkout
                     blnTransComplete = True
                     TransChange = New TransChange
                     TransChange.ShowDialog()
+                    TransChange.Dispose()
                     Me.Close()
 
                 End If
@@ -303,6 +315,7 @@ Public Class Checkout
                 blnTransComplete = True
                 TransChange = New TransChange
                 TransChange.ShowDialog()
+                TransChange.Dispose()
                 Me.Close()
             End If
         End If
@@ -318,6 +331,7 @@ Public Class Checkout
         ' Owning SplitPmt ties it to this form.
         Me.AddOwnedForm(SplitPmt)
         SplitPmt.ShowDialog()
+        SplitPmt.Dispose()
 
         ' After SplitPmt closes, the tendered amount is validated the same way as for a single
         ' payment.
@@ -340,11 +354,13 @@ Public Class Checkout
                 If strPmtMethod = "Credit" Then
                     Dim CreditAuthCode As New CreditAuthCode
                     CreditAuthCode.ShowDialog()
+                    CreditAuthCode.Dispose()
 
                 End If
 
                 TransChange = New TransChange
                 TransChange.ShowDialog()
+                TransChange.Dispose()
                 Me.Close()
             End If
         End If

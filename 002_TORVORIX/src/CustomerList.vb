@@ -155,6 +155,7 @@ Public Class CustomerList
         Dim AddCustomer As New Customer
         ' The list is not reloaded here. A new customer shows only after a search box changes.
         AddCustomer.ShowDialog()
+        AddCustomer.Dispose()
     End Sub
 
 End Class

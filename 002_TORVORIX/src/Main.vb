@@ -132,6 +132,7 @@ Partial Public Class Main
 
         Dim frmCheckout As New Checkout
         frmCheckout.ShowDialog()
+        frmCheckout.Dispose()
 
         If blnTransComplete Then
             RecordSale()
@@ -233,6 +234,7 @@ Partial Public Class Main
         ClearSale()
         Dim frmFind As New TransFind
         frmFind.ShowDialog(Me)
+        frmFind.Dispose()
     End Sub
 
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
@@ -259,16 +261,19 @@ Partial Public Class Main
             frm = New RegisterSoftware
         End If
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub mnuCustomers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCustomers.Click
         Dim frmCustomers As New CustomerList
         frmCustomers.ShowDialog(Me)
+        frmCustomers.Dispose()
     End Sub
 
     Private Sub mnuFindItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFindItem.Click
         Dim frmFindItem As New FindItem
         frmFindItem.ShowDialog(Me)
+        frmFindItem.Dispose()
         ' Mono disables this form while FindItem is open, so FindItem's click on Add Item is lost
         ' there; the item it wrote into txtItemNum is added here.
         If txtItemNum.Text <> "" Then btnAddItem.PerformClick()
@@ -277,6 +282,7 @@ Partial Public Class Main
     Private Sub mnuSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSettings.Click
         Dim frmSettings As New Settings
         frmSettings.ShowDialog()
+        frmSettings.Dispose()
         ' The first save asks for the starting invoice number.
         lblTransNum.Text = Convert.ToString(intTransId)
     End Sub
@@ -299,6 +305,7 @@ Partial Public Class Main
         blnYear = sender Is mnuYearSales Or sender Is mnuCustYearSales
         Dim frmReport As New ReportView
         frmReport.ShowDialog()
+        frmReport.Dispose()
     End Sub
 
     Private Sub mnuInventoryReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuInvByProd.Click, mnuInvByCategory.Click, mnuInvByDepartment.Click
@@ -312,6 +319,7 @@ Partial Public Class Main
         End If
         Dim frmReport As New ReportView
         frmReport.ShowDialog()
+        frmReport.Dispose()
     End Sub
 
     Private Sub mnuBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBackup.Click
@@ -327,6 +335,7 @@ Partial Public Class Main
                 MessageBox.Show("Problem backing up the database" & vbCrLf & vbCrLf & ex.Message)
             End Try
         End If
+        dlgSave.Dispose()
     End Sub
 
     Private Sub mnuRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRestore.Click
@@ -344,5 +353,6 @@ Partial Public Class Main
                 GetNextTransId()
             End If
         End If
+        dlgOpen.Dispose()
     End Sub
 End Class

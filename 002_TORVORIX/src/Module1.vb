@@ -185,6 +185,7 @@ Module Module1
                 If MessageBox.Show("There is an updated version available.  Would you like to download and install the update?" & vbCrLf & vbCrLf & "(You may continue to use the current version while the download completes)", "Update Available", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                     Dim getupdateform As New UpdateAvailable()
                     getupdateform.ShowDialog()
+                    getupdateform.Dispose()
                     Dim sversion As String
                     sversion = "standard"
                     Try
@@ -220,6 +221,7 @@ Module Module1
 
             Dim frmLogin As New Login
             frmLogin.ShowDialog()
+            frmLogin.Dispose()
 
             dbconn.Open()
             DbCommand.Connection = dbconn
@@ -255,6 +257,7 @@ Module Module1
 
             Dim newMain As New Main
             newMain.ShowDialog()
+            newMain.Dispose()
         Catch ex As Exception
             MessageBox.Show("Problem accessing the database.  Please contact customer support with the folowing message" & vbCrLf & vbCrLf & ex.Message)
             dbconn.Close()
@@ -290,6 +293,7 @@ Module Module1
                 Else
                     Dim frmRegister As New RegisterWarning
                     frmRegister.ShowDialog()
+                    frmRegister.Dispose()
                 End If
 
             Else

@@ -45,6 +45,7 @@ Public Class PLU
             dbReader.Close()
             Dim fPluPrice As New PluPrice
             fPluPrice.ShowDialog()
+            fPluPrice.Dispose()
             Me.Close()
         Else
             ' On a miss this form stays open for another try.

@@ -57,6 +57,7 @@ Partial Public Class RegisterWarning
     Private Sub btnRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegister.Click
         Dim frmReg As New RegisterSoftware
         frmReg.ShowDialog()
+        frmReg.Dispose()
         ' ShowDialog blocks, so this form closes only after the registration dialog returns.
         ' Closing still raises Closed, which repeats the over-limit check.
         Me.Close()

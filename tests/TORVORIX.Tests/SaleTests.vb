@@ -59,6 +59,35 @@ Public Class SaleTests
     End Sub
 
     <Fact>
+    Public Sub SalesGoOnOnceTheClosedCheckoutAndItsMessageAreCollected()
+        If Remote.Elsewhere(Me) Then Return
+        Db.AddProduct("100", "Ball", 2.5D, 10, 1)
+        Dim frm As Main = Nothing
+        Ui.Run(Sub()
+                   frm = OpenMain()
+                   AddItem(frm, "100", "1")
+                   Ui.OnForm(Of Checkout)(Sub(f)
+                                              f.btnCash.PerformClick()
+                                              f.txtAmtTendered.Text = "5"
+                                              f.btnCash.PerformClick()
+                                          End Sub)
+                   Ui.OnForm(Of TransChange)(Sub(f) f.btnPrintReceipt.PerformClick())
+                   frm.btnCheckout.PerformClick()
+               End Sub)
+        Assert.Equal({"Please enter amount tendered"}, Ui.Messages)
+        For n As Integer = 1 To 2
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+        Next
+        Ui.Run(Sub()
+                   frm = OpenMain()
+                   AddItem(frm, "100", "1")
+                   Pay(frm, "5", "Cash")
+               End Sub)
+        Assert.Equal(2L, Db.Scalar("SELECT COUNT(*) FROM tblOrders"))
+    End Sub
+
+    <Fact>
     Public Sub ItemAndCheckoutMistakesAreRefused()
         If Remote.Elsewhere(Me) Then Return
         Db.AddProduct("100", "Ball", 2.5D, 10, 1)

@@ -11,7 +11,8 @@ Public Module Ui
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly Answers As New Queue(Of String)
     Private ReadOnly Pending As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
-    Private ReadOnly Handled As New HashSet(Of Form)
+    ' Held weakly, so that the forms the program leaves behind can be collected as they are without the tests.
+    Private ReadOnly Handled As New Runtime.CompilerServices.ConditionalWeakTable(Of Form, Object)
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private UiThread As Thread
     Private WithEvents Ticker As System.Windows.Forms.Timer
@@ -102,9 +103,9 @@ Public Module Ui
 
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-            If Handled.Contains(f) OrElse Not f.Visible Then Continue For
+            If Handled.TryGetValue(f, Nothing) OrElse Not f.Visible Then Continue For
             If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
-                Handled.Add(f)
+                Handled.Add(f, Nothing)
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
                 Console.WriteLine("Message: " & Messages(Messages.Count - 1))
                 Dim button As String = Nothing
@@ -126,7 +127,7 @@ Public Module Ui
                 End If
             End SyncLock
             If act IsNot Nothing Then
-                Handled.Add(f)
+                Handled.Add(f, Nothing)
                 ' Run from the message queue, not inside Tick: the timer doesn't tick again while
                 ' its handler runs, and the action may open a message box of its own.
                 Dim target As Form = f
