@@ -62,9 +62,8 @@ Public Class SaleTests
     Public Sub SalesGoOnOnceTheClosedCheckoutAndItsMessageAreCollected()
         If Remote.Elsewhere(Me) Then Return
         Db.AddProduct("100", "Ball", 2.5D, 10, 1)
-        Dim frm As Main = Nothing
         Ui.Run(Sub()
-                   frm = OpenMain()
+                   Dim frm = OpenMain()
                    AddItem(frm, "100", "1")
                    Ui.OnForm(Of Checkout)(Sub(f)
                                               f.btnCash.PerformClick()
@@ -80,7 +79,7 @@ Public Class SaleTests
             GC.WaitForPendingFinalizers()
         Next
         Ui.Run(Sub()
-                   frm = OpenMain()
+                   Dim frm = OpenMain()
                    AddItem(frm, "100", "1")
                    Pay(frm, "5", "Cash")
                End Sub)
