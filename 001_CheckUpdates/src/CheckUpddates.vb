@@ -9,10 +9,10 @@ Public Class CheckUpddates
     ''' <param name="Version">Version of the Software</param>
     ''' <param name="CurrentVersion">number of the current Version use only the numers</param>
     Public Function Check(ByVal Product As String, ByVal Version As String, ByVal CurrentVersion As String) As String
+        Dim cn As SqlConnection
+        Dim mdr As SqlDataReader
         Try
-            Dim cn As SqlConnection
             Dim cmd As SqlCommand
-            Dim mdr As SqlDataReader
             Dim current As Double
             Dim actual As Double
 
@@ -29,8 +29,9 @@ Public Class CheckUpddates
                 ' Versions compare as numbers, so "1.10" reads as 1.1 and counts as older than
                 ' 1.2.
                 actual = Convert.ToDouble(mdr("Nmbr"))
-                ' Parsed with the current culture; non-numeric text throws and ends in "False".
-                current = Convert.ToDouble(CurrentVersion)
+                ' Parsed with a point as the decimal separator, whatever the culture; non-numeric
+                ' text throws and ends in "False".
+                current = Convert.ToDouble(CurrentVersion, System.Globalization.CultureInfo.InvariantCulture)
 
                 If (current < actual) Then
                     ' The String return type turns this into "True".
@@ -45,6 +46,9 @@ Public Class CheckUpddates
         Catch ex As Exception
             ' Any connection, query or parse failure reports no update.
             Return False
+        Finally
+            If mdr IsNot Nothing Then mdr.Close()
+            If cn IsNot Nothing Then cn.Close()
         End Try
 
     End Function

@@ -213,7 +213,7 @@ Public Class AddItem
             dbconn.Open()
             mycommand = New OleDb.OleDbCommand
             mycommand.CommandText = "SELECT * FROM tblProduct WHERE ProdId = ?"
-            mycommand.Parameters.AddWithValue("@ProdId", txtProdId.Text)
+            mycommand.Parameters.AddWithValue("@ProdId", strProdId)
             mycommand.Connection = dbconn
             myreader = mycommand.ExecuteReader
             ' Any row with this ProdId counts as a duplicate. Nothing is inserted and focus
@@ -266,6 +266,8 @@ Public Class AddItem
                             strVendorId = Convert.ToString(myreader("VendorId"))
                         Else
                             MessageBox.Show("Error updating database." & vbCrLf & vbCrLf & "Please contact technical support", "Error")
+                            dbconn.Close()
+                            Exit Sub
                         End If
                         myreader.Close()
                         mycommand.Dispose()
@@ -306,9 +308,9 @@ Public Class AddItem
                         ' The form is reset for the next item, with Taxable checked again as the
                         ' starting state.
                         chkTaxable.CheckState = CheckState.Checked
-                        cmbCategory.SelectedItem = -1
-                        cmbDepartment.SelectedItem = -1
-                        cmbVendor.SelectedItem = -1
+                        cmbCategory.SelectedIndex = -1
+                        cmbDepartment.SelectedIndex = -1
+                        cmbVendor.SelectedIndex = -1
                         txtProdNotes.Clear()
                         txtProdId.Select()
                     End If

@@ -70,33 +70,43 @@ Public Class Categories
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        DbCommand.CommandText = "DELETE * FROM tblCategory WHERE Category = ?"
-        DbCommand.Parameters.Clear()
-        DbCommand.Parameters.AddWithValue("@Category", txtCategory.Text)
-        DbCommand.Connection = dbconn
-        DbCommand.Connection.Open()
-        DbReader = DbCommand.ExecuteScalar
-        DbCommand.Parameters.Clear()
-        dbconn.Close()
+        Try
+            DbCommand.CommandText = "DELETE * FROM tblCategory WHERE Category = ?"
+            DbCommand.Parameters.Clear()
+            DbCommand.Parameters.AddWithValue("@Category", txtCategory.Text)
+            DbCommand.Connection = dbconn
+            DbCommand.Connection.Open()
+            Dim intDeleted As Integer = DbCommand.ExecuteNonQuery()
+            DbCommand.Parameters.Clear()
+            dbconn.Close()
 
-        MessageBox.Show("Category deleted successfully")
+            If intDeleted = 0 Then
+                MessageBox.Show("Category not found")
+            Else
+                MessageBox.Show("Category deleted successfully")
+            End If
 
-        lstCategories.Items.Clear()
+            lstCategories.Items.Clear()
 
-        DbCommand.CommandText = "SELECT * FROM tblCategory"
-        DbCommand.Connection = dbconn
-        DbCommand.Connection.Open()
-        DbReader = DbCommand.ExecuteReader
+            DbCommand.CommandText = "SELECT * FROM tblCategory"
+            DbCommand.Connection = dbconn
+            DbCommand.Connection.Open()
+            DbReader = DbCommand.ExecuteReader
 
-        If DbReader.HasRows Then
-            Do While DbReader.Read()
-                lstCategories.Items.Add(DbReader("Category"))
-            Loop
-            txtCategory.Clear()
-        Else
-            MessageBox.Show("There are no categories to display." + vbNewLine + vbNewLine + "Please ad a category")
-        End If
-        dbconn.Close()
+            If DbReader.HasRows Then
+                Do While DbReader.Read()
+                    lstCategories.Items.Add(DbReader("Category"))
+                Loop
+                txtCategory.Clear()
+            Else
+                MessageBox.Show("There are no categories to display." + vbNewLine + vbNewLine + "Please ad a category")
+            End If
+            dbconn.Close()
+        Catch ex As Exception
+            DbCommand.Parameters.Clear()
+            MessageBox.Show("Error deleting category.  Please contact technical support" + vbNewLine + vbNewLine + ex.Message)
+            dbconn.Close()
+        End Try
     End Sub
 
     Private Sub lstCategories_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstCategories.SelectedIndexChanged

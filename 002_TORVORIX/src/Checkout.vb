@@ -27,10 +27,10 @@ Public Class Checkout
         strPmtType = "Cash"
         Dim TransChange As TransChange
 
-        If txtAmtTendered.Text = "" Then
+        If Not IsNumeric(txtAmtTendered.Text) Then
             MessageBox.Show("Please enter amount tendered")
         Else
-            decAmtTendered = Convert.ToDecimal(txtAmtTendered.Text)
+            decAmtTendered = CDec(txtAmtTendered.Text)
             ' A result above zero means underpaid. For example, a total of $20.00 with 25 tendered
             ' gives -5.00, which lets the sale go through.
             decChange = Convert.ToDecimal(txtTotal.Text.Replace("$", "")) - Convert.ToDecimal(decAmtTendered)
@@ -56,9 +56,10 @@ Public Class Checkout
 
     Private Sub btnCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheck.Click
         strPmtType = "Check"
+        strPmtMethod = ""
         Dim TransChange As TransChange
 
-        If txtAmtTendered.Text = "" Then
+        If Not IsNumeric(txtAmtTendered.Text) Then
             MessageBox.Show("Please enter amount tendered")
         Else
             decAmtTendered = CDec(txtAmtTendered.Text)
@@ -89,7 +90,7 @@ Public Class Checkout
 
         Dim TransChange As TransChange
 
-        If txtAmtTendered.Text = "" Then
+        If Not IsNumeric(txtAmtTendered.Text) Then
             MessageBox.Show("Please enter amount tendered")
         Else
             decAmtTendered = CDec(txtAmtTendered.Text)
@@ -122,7 +123,7 @@ Public Class Checkout
         strPmtMethod = "Credit"
         Dim TransChange As TransChange
 
-        If txtAmtTendered.Text = "" Then
+        If Not IsNumeric(txtAmtTendered.Text) Then
             MessageBox.Show("Please enter amount tendered")
         Else
             decAmtTendered = CDec(txtAmtTendered.Text)
@@ -154,7 +155,7 @@ Public Class Checkout
 
         Dim TransChange As TransChange
 
-        If txtAmtTendered.Text = "" Then
+        If Not IsNumeric(txtAmtTendered.Text) Then
             MessageBox.Show("Please enter amount tendered")
         Else
             decAmtTendered = CDec(txtAmtTendered.Text)
@@ -186,7 +187,7 @@ Public Class Checkout
         strPmtMethod = "Credit"
         Dim TransChange As TransChange
 
-        If txtAmtTendered.Text = "" Then
+        If Not IsNumeric(txtAmtTendered.Text) Then
             MessageBox.Show("Please enter amount tendered")
         Else
             decAmtTendered = CDec(txtAmtTendered.Text)
@@ -276,10 +277,11 @@ Public Class Checkout
                         DbCommand.Parameters.Clear()
                         dbconn.Close()
 
-                        ' A failed update only shows this message. The sale still completes below.
+                        ' A failed update stops the sale, so no account sale goes through unpaid.
                         MessageBox.Show("Error adjusting available credit.  Please contact customer support with the following message:" & vbCrLf & vbCrLf & ex.Message)
+                        Exit Sub
                     End Try
-                    ' The sale is marked complete only after the credit update has been attempted.
+                    ' The sale is marked complete only after the credit update has succeeded.
                     blnTransComplete = True
                     TransChange = New TransChange
                     TransChange.ShowDialog()
@@ -303,7 +305,7 @@ Public Class Checkout
         strPmtType = "Gift Card"
         Dim TransChange As TransChange
 
-        If txtAmtTendered.Text = "" Then
+        If Not IsNumeric(txtAmtTendered.Text) Then
             MessageBox.Show("Please enter amount tendered")
         Else
             decAmtTendered = CDec(txtAmtTendered.Text)
@@ -338,7 +340,7 @@ Public Class Checkout
         strPmtType = "Split"
         Dim TransChange As TransChange
 
-        If txtAmtTendered.Text = "" Then
+        If Not IsNumeric(txtAmtTendered.Text) Then
             MessageBox.Show("Please enter amount tendered")
         Else
             decAmtTendered = CDec(txtAmtTendered.Text)

@@ -133,6 +133,8 @@ Public Class CustomerList
                     'Verify that tax id number exists for taxable customers
                     If DbReader.Item("Taxable") = "0" Then
                         .chkTaxable.Checked = False
+                    Else
+                        .chkTaxable.Checked = True
                         If DbReader.Item("TaxID") Is DBNull.Value Then
                             MessageBox.Show("Tax ID number not on file", "No Tax ID")
                         Else

@@ -64,37 +64,48 @@ Public Class Departments
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        'Open DB Conncetion
-        DbCommand.CommandText = "DELETE * FROM tblDepartment WHERE Department = ?"
-        DbCommand.Parameters.Clear()
-        ' The text is not quote-stripped here, so it matches only names in the form Add stored
-        ' them.
-        DbCommand.Parameters.AddWithValue("@Department", txtDepartment.Text)
-        DbCommand.Connection = dbconn
-        DbCommand.Connection.Open()
         Try
-            DbReader = DbCommand.ExecuteScalar()
-        Finally
+            'Open DB Conncetion
+            DbCommand.CommandText = "DELETE * FROM tblDepartment WHERE Department = ?"
             DbCommand.Parameters.Clear()
-        End Try
-        dbconn.Close()
-        MessageBox.Show("Department deleted successfully")
-        lstDepartments.Items.Clear()
-        DbCommand.CommandText = "SELECT * FROM tblDepartment"
-        DbCommand.Connection = dbconn
-        DbCommand.Connection.Open()
-        DbReader = DbCommand.ExecuteReader()
-        'Processing
-        If DbReader.HasRows Then
-            While DbReader.Read
-                lstDepartments.Items.Add(DbReader.Item("Department"))
-            End While
-            txtDepartment.Clear()
-        Else
-            MessageBox.Show("There are no Departments to display." & vbCrLf & vbCrLf & "Please ad a Department")
-        End If
+            ' The text is not quote-stripped here, so it matches only names in the form Add stored
+            ' them.
+            DbCommand.Parameters.AddWithValue("@Department", txtDepartment.Text)
+            DbCommand.Connection = dbconn
+            DbCommand.Connection.Open()
+            Dim intDeleted As Integer
+            Try
+                intDeleted = DbCommand.ExecuteNonQuery()
+            Finally
+                DbCommand.Parameters.Clear()
+            End Try
+            dbconn.Close()
+            If intDeleted = 0 Then
+                MessageBox.Show("Department not found")
+            Else
+                MessageBox.Show("Department deleted successfully")
+            End If
+            lstDepartments.Items.Clear()
+            DbCommand.CommandText = "SELECT * FROM tblDepartment"
+            DbCommand.Connection = dbconn
+            DbCommand.Connection.Open()
+            DbReader = DbCommand.ExecuteReader()
+            'Processing
+            If DbReader.HasRows Then
+                While DbReader.Read
+                    lstDepartments.Items.Add(DbReader.Item("Department"))
+                End While
+                txtDepartment.Clear()
+            Else
+                MessageBox.Show("There are no Departments to display." & vbCrLf & vbCrLf & "Please ad a Department")
+            End If
 
-        dbconn.Close()
+            dbconn.Close()
+        Catch ERR As Exception
+            DbCommand.Parameters.Clear()
+            MessageBox.Show("Error deleting Department.  Please contact technical support" & vbCrLf & vbCrLf & ERR.Message)
+            dbconn.Close()
+        End Try
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click

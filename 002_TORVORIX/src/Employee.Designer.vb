@@ -123,6 +123,7 @@ Partial Class Employee
         '
         Me.txtPassword.Location = New System.Drawing.Point(80, 136)
         Me.txtPassword.Name = "txtPassword"
+        Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPassword.Size = New System.Drawing.Size(96, 20)
         Me.txtPassword.TabIndex = 4
         Me.txtPassword.Text = ""

@@ -1,6 +1,8 @@
 Imports ADODB
 Public Class Employee
     Dim intindex As Integer
+    ' The ID of the employee picked in the combo, which Edit replaces even when the ID box is changed.
+    Dim strPickedEmpId As String = ""
 
     Public Sub New()
         MyBase.New()
@@ -60,9 +62,12 @@ Public Class Employee
         Try
             dbconn.Open()
             'Check that the employeeID is unique
-            DbCommand.CommandText = "SELECT * FROM tblEmployee WHERE EmpId = '" & txtEmpId.Text.Replace("'", "") & "'"
+            DbCommand.CommandText = "SELECT * FROM tblEmployee WHERE EmpId = ?"
+            DbCommand.Parameters.Clear()
+            DbCommand.Parameters.AddWithValue("@EmpId", txtEmpId.Text)
             DbCommand.Connection = dbconn
             DbReader = DbCommand.ExecuteReader()
+            DbCommand.Parameters.Clear()
             If DbReader.Read Then
                 DbReader.Close()
                 dbconn.Close()
@@ -80,7 +85,11 @@ Public Class Employee
                 Try
                     dbconn.Open()
 
-                    Dim cmd As New OleDb.OleDbCommand("INSERT INTO tblEmployee VALUES ('" + txtEmpId.Text.Replace("'", "") + "','" + txtPassword.Text.Replace("'", "") + "','" + txtName.Text.Replace("'", "") + "','" + intNewEmpLevel.ToString + "')", dbconn)
+                    Dim cmd As New OleDb.OleDbCommand("INSERT INTO tblEmployee VALUES (?, ?, ?, ?)", dbconn)
+                    cmd.Parameters.AddWithValue("@EmpId", txtEmpId.Text)
+                    cmd.Parameters.AddWithValue("@Password", txtPassword.Text)
+                    cmd.Parameters.AddWithValue("@Name", txtName.Text)
+                    cmd.Parameters.AddWithValue("@Level", intNewEmpLevel)
                     Dim objReader As OleDb.OleDbDataReader = CType(cmd.ExecuteScalar(), OleDb.OleDbDataReader)
                     MessageBox.Show("Employee added successfuly", "Employee added")
                     cmd.Dispose()
@@ -90,6 +99,7 @@ Public Class Employee
                     txtPassword.Text = ""
                     chkAdmin.CheckState = CheckState.Unchecked
                     cmbEmployee.Text = "**Select Employee**"
+                    strPickedEmpId = ""
                 Catch oEx As Exception
                     MessageBox.Show("Error adding employee to database" + vbCrLf + "Please contact technical support" + vbCrLf + vbCrLf + oEx.Message, "Error")
                     DbCommand.Dispose()
@@ -147,17 +157,21 @@ Public Class Employee
 
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         'Save the employee changes out
+        ' The delete and the insert below are one transaction, so a failed insert keeps the old row.
+        Dim trans As OleDb.OleDbTransaction
         Try
             dbconn.Open()
+            trans = dbconn.BeginTransaction()
             Dim cmd As New OleDb.OleDbCommand("DELETE * FROM tblEmployee WHERE EmpID = ?", dbconn)
-            cmd.Parameters.AddWithValue("@EmpID", txtEmpId.Text)
+            cmd.Transaction = trans
+            cmd.Parameters.AddWithValue("@EmpID", If(strPickedEmpId = "", txtEmpId.Text, strPickedEmpId))
             Dim objReader As OleDb.OleDbDataReader = CType(cmd.ExecuteScalar(), OleDb.OleDbDataReader)
             cmd.Dispose()
-            dbconn.Close()
         Catch oEx As Exception
             MessageBox.Show("Error editing employee information" + vbCrLf + "Please contact technical support" + vbCrLf + oEx.Message, "Error")
             DbCommand.Dispose()
             dbconn.Close()
+            Exit Sub
         End Try
         'Check if employee is an admin
         If chkAdmin.CheckState = CheckState.Checked Then
@@ -166,10 +180,14 @@ Public Class Employee
             intNewEmpLevel = 1
         End If
         Try
-            dbconn.Open()
-
-            Dim cmd As New OleDb.OleDbCommand("INSERT INTO tblEmployee VALUES ('" + txtEmpId.Text.Replace("'", "") + "','" + txtPassword.Text.Replace("'", "") + "','" + txtName.Text.Replace("'", "") + "','" + intNewEmpLevel.ToString + "')", dbconn)
+            Dim cmd As New OleDb.OleDbCommand("INSERT INTO tblEmployee VALUES (?, ?, ?, ?)", dbconn)
+            cmd.Transaction = trans
+            cmd.Parameters.AddWithValue("@EmpId", txtEmpId.Text)
+            cmd.Parameters.AddWithValue("@Password", txtPassword.Text)
+            cmd.Parameters.AddWithValue("@Name", txtName.Text)
+            cmd.Parameters.AddWithValue("@Level", intNewEmpLevel)
             Dim objReader As OleDb.OleDbDataReader = CType(cmd.ExecuteScalar(), OleDb.OleDbDataReader)
+            trans.Commit()
             MessageBox.Show("Employee information successfully edited", "Employee edited")
             cmd.Dispose()
             dbconn.Close()
@@ -178,9 +196,11 @@ Public Class Employee
             txtPassword.Text = ""
             chkAdmin.CheckState = CheckState.Unchecked
             cmbEmployee.Text = "**Select Employee**"
+            strPickedEmpId = ""
         Catch oEx As Exception
             MessageBox.Show("Error editing employee information" + vbCrLf + "Please contact technical support" + vbCrLf + oEx.Message, "Error")
             DbCommand.Dispose()
+            ' Closing before Commit rolls the delete back.
             dbconn.Close()
         End Try
 
@@ -233,6 +253,7 @@ Public Class Employee
         If SearchReader.Read Then
             txtName.Text = SearchReader.Item("Name")
             txtEmpId.Text = SearchReader.Item("EmpID")
+            strPickedEmpId = txtEmpId.Text
             txtPassword.Text = SearchReader.Item("Password")
             If SearchReader.Item("Level") = 3 Then
                 chkAdmin.CheckState = CheckState.Checked
@@ -262,6 +283,7 @@ Public Class Employee
                 cmd.Dispose()
                 dbconn.Close()
                 MessageBox.Show("Employee successfully deleted")
+                strPickedEmpId = ""
                 txtName.Text = ""
                 txtEmpId.Text = ""
                 txtPassword.Text = ""

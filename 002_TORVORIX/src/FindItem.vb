@@ -17,26 +17,31 @@ Public Class FindItem
         ' The index tracks the row just added, so it must start at zero to match lstPlu.Items.
         gshrItemLookupIndex = 0     'Reset this varaiable to the start
 
-        dbconn.Open()
+        Try
+            dbconn.Open()
 
-        'Get the plu list information
-        CmdSqlP = New OleDb.OleDbCommand("SELECT * FROM tblProduct ORDER BY Category, ProdId", dbconn)
-        ReaderP = CmdSqlP.ExecuteReader
-        Do While ReaderP.Read
-            ' Sub-items must stay in column order: Description, Price, Qty, Category, Dept.
-            lstPlu.Items.Add(ReaderP("ProdId"))
-            lstPlu.Items(gshrItemLookupIndex).SubItems.Add(ReaderP("Description"))
-            lstPlu.Items(gshrItemLookupIndex).SubItems.Add(ReaderP("Price"))
-            lstPlu.Items(gshrItemLookupIndex).SubItems.Add(ReaderP("Qty"))
-            lstPlu.Items(gshrItemLookupIndex).SubItems.Add(ReaderP("Category"))
-            lstPlu.Items(gshrItemLookupIndex).SubItems.Add(ReaderP("Department"))
+            'Get the plu list information
+            CmdSqlP = New OleDb.OleDbCommand("SELECT * FROM tblProduct ORDER BY Category, ProdId", dbconn)
+            ReaderP = CmdSqlP.ExecuteReader
+            Do While ReaderP.Read
+                ' Sub-items must stay in column order: Description, Price, Qty, Category, Dept.
+                lstPlu.Items.Add(ReaderP("ProdId"))
+                lstPlu.Items(gshrItemLookupIndex).SubItems.Add(ReaderP("Description"))
+                lstPlu.Items(gshrItemLookupIndex).SubItems.Add(ReaderP("Price"))
+                lstPlu.Items(gshrItemLookupIndex).SubItems.Add(ReaderP("Qty"))
+                lstPlu.Items(gshrItemLookupIndex).SubItems.Add(ReaderP("Category"))
+                lstPlu.Items(gshrItemLookupIndex).SubItems.Add(ReaderP("Department"))
 
-            gshrItemLookupIndex = gshrItemLookupIndex + 1
-        Loop
+                gshrItemLookupIndex = gshrItemLookupIndex + 1
+            Loop
 
-        dbconn.Close()
-        CmdSqlP.Dispose()
-        ReaderP.Close()
+            dbconn.Close()
+            CmdSqlP.Dispose()
+            ReaderP.Close()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            dbconn.Close()
+        End Try
     End Sub
 
     Private Sub btnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddItem.Click

@@ -14,9 +14,8 @@ Public Class InitialInvNum
     ''' Stores a voided placeholder order just below the entered number before the dialog closes.
     ''' </summary>
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' Only empty text is caught here; non-numeric or out-of-range text makes the conversion
-        ' below throw.
-        If txtInvNum.Text = "" Then
+        ' Empty, non-numeric or out-of-range text is caught here, before the conversion below.
+        If Not Integer.TryParse(txtInvNum.Text, Nothing) Then
             MessageBox.Show("You must enter a valid invoice number")
             txtInvNum.Select()
         Else
@@ -38,11 +37,14 @@ Public Class InitialInvNum
             Catch ex As Exception
                 dbconn.Close()
                 MessageBox.Show("Problem acessing the database.  Please contact technical support with the following message" & vbCrLf & vbCrLf & ex.Message)
-                dbconn.Open()
-                ' Any failure, including bad input, clears CoSet and exits the app.
-                Dim dbCmd As New OleDb.OleDbCommand("UPDATE tblSettings SET CoSet = No", dbconn)
-                Dim dbReader As OleDb.OleDbDataReader = dbCmd.ExecuteScalar
-                dbCmd.Dispose()
+                ' Any database failure clears CoSet, where the database can still be opened, and exits the app.
+                Try
+                    dbconn.Open()
+                    Dim dbCmd As New OleDb.OleDbCommand("UPDATE tblSettings SET CoSet = No", dbconn)
+                    Dim dbReader As OleDb.OleDbDataReader = dbCmd.ExecuteScalar
+                    dbCmd.Dispose()
+                Catch
+                End Try
                 dbconn.Close()
                 Application.Exit()
             End Try

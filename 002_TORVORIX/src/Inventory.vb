@@ -300,9 +300,9 @@ Public Class Inventory
                 txtProdNotes.Text = reader(“Notes”)
             End If
 
-            ' Any nonzero stored value checks the box; Add and Edit store the CheckState number,
-            ' so Checked is saved as "1" and Unchecked as "0".
-            If reader("Taxable") = 0 Then
+            ' Any nonzero stored value checks the box and an empty one clears it; Add and Edit store
+            ' the CheckState number, so Checked is saved as "1" and Unchecked as "0".
+            If reader("Taxable") Is DBNull.Value OrElse reader("Taxable") = 0 Then
                 chkTaxable.Checked = False
             Else
                 chkTaxable.Checked = True
@@ -443,6 +443,8 @@ Public Class Inventory
                             strVendorId = Convert.ToString(reader("VendorId"))
                         Else
                             MessageBox.Show("Error updating database." & vbCrLf & vbCrLf & "Please contact technical support", "Error")
+                            dbconn.Close()
+                            Exit Sub
                         End If
 
                         reader.Close()
@@ -514,21 +516,13 @@ Public Class Inventory
     End Sub
 
     ''' <summary>
-    ''' An edit is a delete followed by an insert of the whole row. The delete runs before any check
-    ''' below, so every path after it depends on the insert to put the product back.
+    ''' An edit is a delete followed by an insert of the whole row. Both run after the checks
+    ''' below, in one transaction, so a stopped edit or a failed insert keeps the product.
     ''' </summary>
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
 
-        'delete item first and then add back with updates
-
-        dbconn.Open()
         Dim myCommand As New OleDb.OleDbCommand
-        myCommand.CommandText = "DELETE * FROM tblProduct WHERE ProdId = ?"
-        myCommand.Parameters.AddWithValue("ProdId", Me.txtProdId.Text)
-        myCommand.Connection = dbconn
-        Dim reader As OleDb.OleDbDataReader = CType(myCommand.ExecuteScalar, OleDb.OleDbDataReader)
-
-        dbconn.Close()
+        Dim reader As OleDb.OleDbDataReader
 
         Try
 
@@ -583,10 +577,21 @@ Public Class Inventory
                         reader.Close()
                         myCommand.Dispose()
                         dbconn.Close()
+                        ' A vendor that may be left blank on edit goes on; a named one that is gone stops it.
+                        If cmbVendor.Text <> "" Then Exit Sub
                     End If
 
                     dbconn.Close()
                     dbconn.Open()
+
+                    'delete item first and then add back with updates
+                    Dim trans As OleDb.OleDbTransaction = dbconn.BeginTransaction()
+                    myCommand.Transaction = trans
+                    myCommand.CommandText = "DELETE * FROM tblProduct WHERE ProdId = ?"
+                    myCommand.Parameters.Clear()
+                    myCommand.Parameters.AddWithValue("ProdId", Me.txtProdId.Text)
+                    myCommand.Connection = dbconn
+                    reader = CType(myCommand.ExecuteScalar, OleDb.OleDbDataReader)
 
                     myCommand.CommandText = "INSERT INTO tblProduct (ProdID, Category, Description, Description2, Cost, Price, Department, Qty, Taxable, VendorID, Notes) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
                     myCommand.Parameters.Clear()
@@ -604,6 +609,7 @@ Public Class Inventory
                     myCommand.Connection = dbconn
 
                     reader = CType(myCommand.ExecuteScalar, OleDb.OleDbDataReader)
+                    trans.Commit()
 
                     dbconn.Close()
                     MessageBox.Show("Item successfully updated", "Item updated")
@@ -629,6 +635,7 @@ Public Class Inventory
         Catch ex As Exception
             MessageBox.Show("Error updating database." & vbCrLf & vbCrLf & "Please contact technical support" & vbCrLf & vbCrLf & ex.Message, "Error")
             myCommand.Dispose()
+            ' Closing before Commit rolls the delete back.
             dbconn.Close()
         End Try
 

@@ -206,8 +206,9 @@ Module Module1
                         Else
                             MessageBox.Show("There has been an error in retrieving the update.  Please contact technical support", "Problem retrieving update", MessageBoxButtons.OK)
                         End If
+                        SqlConn.Close()
                     Catch ex As Exception
-
+                        SqlConn.Close()
                         MessageBox.Show("You must be connected to the internet to receive version update notifications")
 
                     End Try
@@ -380,7 +381,9 @@ Module Module1
 
 1:
         MsgBox("This field cannot be added to the table." & Chr(13) & "It may already exist or it may contain " & Chr(13) & "unuseable characters or keywords, such " & Chr(13) & "as 'Text', 'Percent', or Decimal'", MsgBoxStyle.Critical, "Access Error!")
-        On Error GoTo 0
+        ' The connection may never have opened, and closing it then raises an error of its own.
+        On Error GoTo -1
+        On Error Resume Next
         conAdd.Close()
         conAdd = Nothing
         Exit Function
@@ -393,6 +396,7 @@ Module Module1
                 Exit Sub
             End If
             strValueData = CStr(Key.GetValue(ValueName, ""))
+            Key.Close()
         Catch ex As Exception
             MessageBox.Show("Error acessing registry")
         End Try

@@ -214,6 +214,9 @@ Public Class ReportView
         End Try
         ' These run after the Try block, so they are reset even when loading or filling fails.
         blnDay = False
+        blnWeek = False
+        blnMonth = False
+        blnYear = False
         strReportType = ""
     End Sub
 

@@ -17,9 +17,9 @@ Public Class SplitPmt
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' Only the exact text "0.00" counts as missing. The TextChanged handlers write it back
-        ' when a box is emptied.
-        If (txtPmt1.Text = "0.00") Or (txtPmt2.Text = "0.00") Then
+        ' The exact text "0.00" counts as missing, as does text that is not an amount. The
+        ' TextChanged handlers write "0.00" back when a box is emptied.
+        If (txtPmt1.Text = "0.00") Or (txtPmt2.Text = "0.00") Or Not Double.TryParse(txtPmt1.Text.Replace("$", ""), Nothing) Or Not Double.TryParse(txtPmt2.Text.Replace("$", ""), Nothing) Then
             MessageBox.Show("Please enter both payment amounts")
         ElseIf (cmbType1.Text = "**Select Type**") Or (cmbType2.Text = "**Select Type**") Then
             MessageBox.Show("Please select both payment types")
@@ -30,7 +30,7 @@ Public Class SplitPmt
             ' The dialog must be shown with a Checkout form as its Owner, because Owner is cast to
             ' Checkout here.
             objForm = Me.Owner
-            strAmtTendered = Convert.ToString(Convert.ToDouble(txtPmt1.Text) + Convert.ToDouble(txtPmt2.Text))
+            strAmtTendered = Convert.ToString(Convert.ToDouble(txtPmt1.Text.Replace("$", "")) + Convert.ToDouble(txtPmt2.Text.Replace("$", "")))
             objForm.txtAmtTendered.Text = Microsoft.VisualBasic.Format(strAmtTendered, "Currency")
             Me.Close()
         End If
@@ -38,9 +38,11 @@ Public Class SplitPmt
 
     Private Sub txtPmt1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPmt1.TextChanged
         ' Refilling an empty box raises TextChanged again, but both boxes then hold text, so the
-        ' conversions below never get an empty string.
+        ' conversions below never get an empty string, nor text that is not a number.
         If txtPmt1.Text = "" Then txtPmt1.Text = "0.00"
         If txtPmt2.Text = "" Then txtPmt2.Text = "0.00"
+        ' A partly typed amount such as "." or "-" leaves the balance as it was until it is a number.
+        If Not Double.TryParse(txtPmt1.Text.Replace("$", ""), Nothing) Or Not Double.TryParse(txtPmt2.Text.Replace("$", ""), Nothing) Then Exit Sub
 
         strTransTotal = strTransTotal.Replace("$", "")
         strAmtTendered = Convert.ToString(Convert.ToDouble(txtPmt1.Text.Replace("$", "")) + Convert.ToDouble(txtPmt2.Text.Replace("$", "")))
@@ -65,6 +67,8 @@ Public Class SplitPmt
     Private Sub txtPmt2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPmt2.TextChanged
         If txtPmt1.Text = "" Then txtPmt1.Text = "0.00"
         If txtPmt2.Text = "" Then txtPmt2.Text = "0.00"
+        ' A partly typed amount such as "." or "-" leaves the balance as it was until it is a number.
+        If Not Double.TryParse(txtPmt1.Text.Replace("$", ""), Nothing) Or Not Double.TryParse(txtPmt2.Text.Replace("$", ""), Nothing) Then Exit Sub
 
         strTransTotal = strTransTotal.Replace("$", "")
         strAmtTendered = Convert.ToString(Convert.ToDouble(txtPmt1.Text.Replace("$", "")) + Convert.ToDouble(txtPmt2.Text.Replace("$", "")))

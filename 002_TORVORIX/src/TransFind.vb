@@ -105,6 +105,7 @@ Public Class TransFind
                 If DbReader.Read Then
                     objMain.txtTotal.Text = Convert.ToString(Format(DbReader("Total"), "Currency"))
                 End If
+                DbReader.Close()
 
                 objMain.btnCheckout.Visible = False
 

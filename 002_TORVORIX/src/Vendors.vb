@@ -167,10 +167,9 @@ Public Class Vendors
             'OPEN THE DATABASE CONNECTION
             dbconn.Open()
 
-            ' With LIKE, any % or _ in the typed ID acts as a wildcard. For example, "A%" counts
-            ' as taken if any ID starts with A. Text with no wildcards matches only an equal ID.
-            Dim SQLcommand As New OleDbCommand("SELECT * FROM tblVendor WHERE VendorId LIKE ?", dbconn)
-            SQLcommand.Parameters.AddWithValue("@VendorID", txtVendorID.Text)
+            ' The ID is checked as it will be stored, apostrophes removed.
+            Dim SQLcommand As New OleDbCommand("SELECT * FROM tblVendor WHERE VendorId = ?", dbconn)
+            SQLcommand.Parameters.AddWithValue("@VendorID", txtVendorID.Text.Replace("'", ""))
             Dim dr As OleDbDataReader = SQLcommand.ExecuteReader
             'IF THE QUERY RETURNED (even 1 record) THEN ALERT THE USER
             If dr.Read Then
@@ -223,6 +222,7 @@ Public Class Vendors
             End If
         Catch ex As Exception
             MessageBox.Show("Error searching database.  Please contact support with the following message" & vbCrLf & vbCrLf & ex.Message)
+            dbconn.Close()
         End Try
 
         ' This refresh runs whatever happened above, including a duplicate ID or a failed insert.
@@ -291,16 +291,17 @@ Public Class Vendors
 
     ''' <summary>
     ''' Update deletes the row with this VendorID and then inserts a fresh row with the same ID, on
-    ''' one connection. The delete takes effect before the insert runs, so an error in the insert
-    ''' leaves no row for that ID.
+    ''' one connection and in one transaction, so an error in the insert keeps the old row.
     ''' </summary>
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         Try
             'OPEN THE DATABASE CONNECTION
             dbconn.Open()
 
+            Dim trans As OleDbTransaction = dbconn.BeginTransaction()
             'UPDATE THE RECORD
             Dim sqlCommand1 As New OleDbCommand("DELETE * FROM tblVendor WHERE VendorID = ?", dbconn)
+            sqlCommand1.Transaction = trans
             sqlCommand1.Parameters.AddWithValue("@VendorID", txtVendorID.Text)
             Dim dr As OleDbDataReader = sqlCommand1.ExecuteScalar
             'THE SQL STATEMENT
@@ -309,7 +310,9 @@ Public Class Vendors
             sqlStr = "INSERT INTO tblVendor VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?)"
             'Create the ADO command to execute the SQL statement
             Dim cmd As New OleDbCommand(sqlStr, dbconn)
-            cmd.Parameters.AddWithValue("@VendorID", txtVendorID.Text.Replace("'", ""))
+            cmd.Transaction = trans
+            ' The ID is kept as it is stored, so the row is replaced under the same ID.
+            cmd.Parameters.AddWithValue("@VendorID", txtVendorID.Text)
             cmd.Parameters.AddWithValue("@VName", txtName.Text.Replace("'", ""))
             cmd.Parameters.AddWithValue("@Address", txtAddress.Text.Replace("'", ""))
             cmd.Parameters.AddWithValue("@Address2", txtAddress2.Text.Replace("'", ""))
@@ -324,6 +327,7 @@ Public Class Vendors
             cmd.Parameters.AddWithValue("@AccountNum", txtAcctNum.Text.Replace("'", ""))
             'Execute the SQL statement
             Dim dr2 As OleDbDataReader = cmd.ExecuteScalar
+            trans.Commit()
             'CLOSE THE DATABASE CONNECTION
             dbconn.Close()
             'DISPOSE OF THE COMMAND
@@ -335,7 +339,7 @@ Public Class Vendors
             'THERE WAS AN ERROR UPDATING THE TABLE
             MessageBox.Show("Error updating database.  Please contact support with the following error" & vbCrLf & vbCrLf & ex.Message)
             ' Closes the connection after a failure in either statement so the refresh below can
-            ' open it.
+            ' open it. Closing before Commit rolls the delete back.
             dbconn.Close()
         End Try
 
@@ -406,35 +410,40 @@ Public Class Vendors
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim response As DialogResult = MessageBox.Show("Are you sure you want to delete this vendor?", "Confirm Delete", MessageBoxButtons.YesNo)
         If response = DialogResult.Yes Then
-            'OPEN THE DATABASE CONNECTION
-            dbconn.Open()
+            Try
+                'OPEN THE DATABASE CONNECTION
+                dbconn.Open()
 
-            'DELETE THE RECORD
-            Dim sqlCommand1 As New OleDbCommand("DELETE * FROM tblVendor WHERE VendorID = ?", dbconn)
-            ' The ID is matched exactly as typed, apostrophes included. An empty box matches only
-            ' rows whose VendorID is empty text.
-            sqlCommand1.Parameters.AddWithValue("@VendorID", txtVendorID.Text)
-            Dim dr As OleDbDataReader = sqlCommand1.ExecuteScalar
-            'CLOSE THE DATABASE CONNECTION
-            dbconn.Close()
-            'DISPOSE OF THE COMMAND
-            sqlCommand1.Dispose()
-            txtVendorID.Text = ""
-            txtName.Text = ""
-            txtAddress.Text = ""
-            txtAddress2.Text = ""
-            txtCity.Text = ""
-            txtState.Text = ""
-            txtZip.Text = ""
-            txtPhone.Text = ""
-            txtFax.Text = ""
-            txtEmail.Text = ""
-            txtContact.Text = ""
-            txtCredit.Text = ""
-            txtAcctNum.Text = ""
-            ' This loads the first vendor again, and the refresh below then selects index 0 a
-            ' second time.
-            cmbVendors.SelectedIndex = 0
+                'DELETE THE RECORD
+                Dim sqlCommand1 As New OleDbCommand("DELETE * FROM tblVendor WHERE VendorID = ?", dbconn)
+                ' The ID is matched exactly as typed, apostrophes included. An empty box matches only
+                ' rows whose VendorID is empty text.
+                sqlCommand1.Parameters.AddWithValue("@VendorID", txtVendorID.Text)
+                Dim dr As OleDbDataReader = sqlCommand1.ExecuteScalar
+                'CLOSE THE DATABASE CONNECTION
+                dbconn.Close()
+                'DISPOSE OF THE COMMAND
+                sqlCommand1.Dispose()
+                txtVendorID.Text = ""
+                txtName.Text = ""
+                txtAddress.Text = ""
+                txtAddress2.Text = ""
+                txtCity.Text = ""
+                txtState.Text = ""
+                txtZip.Text = ""
+                txtPhone.Text = ""
+                txtFax.Text = ""
+                txtEmail.Text = ""
+                txtContact.Text = ""
+                txtCredit.Text = ""
+                txtAcctNum.Text = ""
+                ' This loads the first vendor again, and the refresh below then selects index 0 a
+                ' second time. On an empty list this throws, and the catch shows the message.
+                cmbVendors.SelectedIndex = 0
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                dbconn.Close()
+            End Try
         End If
 
         Try

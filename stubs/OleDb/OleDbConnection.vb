@@ -98,7 +98,8 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Protected Overrides Function BeginDbTransaction(isolationLevel As IsolationLevel) As DbTransaction
-            Throw New NotSupportedException()
+            If Sqlite Is Nothing Then Throw New InvalidOperationException("The connection is not open.")
+            Return New OleDbTransaction(Me, Sqlite.BeginTransaction())
         End Function
 
         Protected Overrides Function CreateDbCommand() As DbCommand

@@ -24,13 +24,13 @@ Public Class CheckUpdatesTests
     ' The library reads the "UpdateServer" connection string from the running program's config file, which the
     ' configuration system reads once per AppDomain (Mono's RefreshSection reloads nothing). So each check runs in
     ' an AppDomain of its own whose config file, written here, names the port, as TORVORIX.exe.config would.
-    Private Shared Function CheckOn(port As Integer, product As String, version As String, current As String) As String
+    Private Shared Function CheckOn(port As Integer, product As String, version As String, current As String, Optional culture As String = "en-US") As String
         Dim config = Path.GetTempFileName()
         File.WriteAllText(config, "<configuration><connectionStrings><add name=""UpdateServer"" connectionString=""Data Source=127.0.0.1," &
             port & ";Initial Catalog=DB_127627;User ID=test;Password=test;Connect Timeout=3"" /></connectionStrings></configuration>")
         Dim domain = AppDomain.CreateDomain("CheckUpdates", Nothing, New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = config})
         Try
-            domain.SetData("args", {product, version, current})
+            domain.SetData("args", {product, version, current, culture})
             domain.DoCallBack(AddressOf RunCheck)
             Return CStr(domain.GetData("result"))
         Finally
@@ -41,6 +41,7 @@ Public Class CheckUpdatesTests
 
     Private Shared Sub RunCheck()
         Dim a = CType(AppDomain.CurrentDomain.GetData("args"), String())
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(a(3))
         AppDomain.CurrentDomain.SetData("result", New CheckUpddates().Check(a(0), a(1), a(2)))
     End Sub
 
@@ -53,6 +54,11 @@ Public Class CheckUpdatesTests
     <InlineData("Unknown", "standard", "1.2", "False")>
     Public Sub TrueOnlyWhenTheServersNumberIsAboveTheCurrentVersion(product As String, version As String, current As String, expected As String)
         Assert.Equal(expected, CheckOn(server.Port, product, version, current))
+    End Sub
+
+    <Fact>
+    Public Sub TheCurrentVersionIsReadTheSameUnderACommaDecimalCulture()
+        Assert.Equal("True", CheckOn(server.Port, "TORVORIX", "standard", "1.2", "de-DE"))
     End Sub
 
     <Fact>

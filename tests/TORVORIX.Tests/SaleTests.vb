@@ -99,13 +99,15 @@ Public Class SaleTests
                    AddItem(frm, "100", "1")
                    ' Not enough tendered: Checkout stays open, and is closed without a sale
                    Ui.OnForm(Of Checkout)(Sub(f)
+                                              f.txtAmtTendered.Text = "ten"
+                                              f.btnCheck.PerformClick()
                                               f.txtAmtTendered.Text = "1"
                                               f.btnCash.PerformClick()
                                               f.Close()
                                           End Sub)
                    frm.btnCheckout.PerformClick()
                End Sub)
-        Assert.Equal({"There are no items in this sale", "Please enter an item number", "Item not found in database", "Not enough tendered to complete sale"}, Ui.Messages)
+        Assert.Equal({"There are no items in this sale", "Please enter an item number", "Item not found in database", "Please enter amount tendered", "Not enough tendered to complete sale"}, Ui.Messages)
         Assert.Equal(0L, Db.Scalar("SELECT COUNT(*) FROM tblOrders"))
     End Sub
 
@@ -149,7 +151,10 @@ Public Class SaleTests
                    Pay(frm, "10", "Visa")
                    AddItem(frm, "200", "3")
                    Ui.OnForm(Of SplitPmt)(Sub(f)
-                                              f.txtPmt1.Text = "10"
+                                              ' Amounts part typed, then one with its dollar sign
+                                              f.txtPmt1.Text = "."
+                                              f.txtPmt2.Text = "-"
+                                              f.txtPmt1.Text = "$10"
                                               f.txtPmt2.Text = "20"
                                               f.btnOk.PerformClick()
                                               Assert.Equal("Please select both payment types", Ui.Messages.Last())
@@ -174,6 +179,15 @@ Public Class SaleTests
         Db.Exec("INSERT INTO tblCustomer (AccountNum, Name, Taxable, AvailableCredit) VALUES ('D2', 'Bob', 1, 0)")
         Ui.Run(Sub()
                    Dim frm = OpenMain()
+                   ' A taxable customer ticks the taxable box, and one with no tax ID is warned of
+                   frm.chkTaxable.Checked = False
+                   Ui.OnForm(Of CustomerList)(Sub(f)
+                                                  f.txtName.Text = "Bob"
+                                                  f.lstCustomer.Items(0).Selected = True
+                                                  f.btnSelect.PerformClick()
+                                              End Sub)
+                   frm.mnuCustomers.PerformClick()
+                   Assert.True(frm.chkTaxable.Checked)
                    Ui.OnForm(Of CustomerList)(Sub(f)
                                                   f.txtName.Text = "An"
                                                   Assert.Equal(1, f.lstCustomer.Items.Count)
@@ -208,7 +222,7 @@ Public Class SaleTests
                    Assert.True(frm.btnCheckout.Visible)
                    Assert.Equal("2", frm.lblTransNum.Text)
                End Sub)
-        Assert.Empty(Ui.Messages)
+        Assert.Equal({"Tax ID number not on file"}, Ui.Messages)
     End Sub
 
     <Fact>

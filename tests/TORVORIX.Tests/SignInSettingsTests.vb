@@ -29,6 +29,8 @@ Public Class SignInSettingsTests
         If Remote.Elsewhere(Me) Then Return
         Ui.Run(Sub()
                    Ui.OnForm(Of InitialInvNum)(Sub(f)
+                                                   f.txtInvNum.Text = "ten"
+                                                   f.btnOk.PerformClick()
                                                    f.txtInvNum.Text = "1000"
                                                    f.btnOk.PerformClick()
                                                End Sub)
@@ -54,7 +56,7 @@ Public Class SignInSettingsTests
                    m.Show()
                    Assert.Equal("1000", m.lblTransNum.Text)
                End Sub)
-        Assert.Equal({"The tax rate and the number of receipt copies must be numbers", "Company settings saved", "Company settings saved"}, Ui.Messages)
+        Assert.Equal({"The tax rate and the number of receipt copies must be numbers", "Company settings saved", "You must enter a valid invoice number", "Company settings saved"}, Ui.Messages)
         Assert.Equal("Shop", strCoName)
         Assert.Equal("Front", strPrinterName)
         Assert.Equal(2, intPrintCopies)

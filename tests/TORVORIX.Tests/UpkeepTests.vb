@@ -40,9 +40,17 @@ Public Class UpkeepTests
                    dep.lstDepartments.SelectedIndex = 0
                    dep.btnDelete.PerformClick()
                    Assert.Empty(dep.lstDepartments.Items)
+                   ' A delete that fails is reported, and the shared connection is closed again
+                   dbconn.Open()
+                   frm.btnDelete.PerformClick()
+                   dbconn.Open()
+                   dep.btnDelete.PerformClick()
+                   Assert.Equal(ConnectionState.Closed, dbconn.State)
                End Sub)
         Assert.Equal({"Category added successfully", "Category deleted successfully", "There are no categories to display." & vbCrLf & vbCrLf & "Please ad a category",
-                      "Department added successfully", "Department deleted successfully", "There are no Departments to display." & vbCrLf & vbCrLf & "Please ad a Department"}, Ui.Messages)
+                      "Department added successfully", "Department deleted successfully", "There are no Departments to display." & vbCrLf & vbCrLf & "Please ad a Department",
+                      "Error deleting category.  Please contact technical support" & vbCrLf & vbCrLf & "The connection is already open.",
+                      "Error deleting Department.  Please contact technical support" & vbCrLf & vbCrLf & "The connection is already open."}, Ui.Messages)
         Assert.Equal(0L, Db.Scalar("SELECT COUNT(*) FROM tblCategory"))
         Assert.Equal(0L, Db.Scalar("SELECT COUNT(*) FROM tblDepartment"))
     End Sub
@@ -50,6 +58,15 @@ Public Class UpkeepTests
     <Fact>
     Public Sub VendorsAddRefuseTakenIdPickUpdateAndDelete()
         If Remote.Elsewhere(Me) Then Return
+        ' Delete confirmed on an empty list is reported, not a crash
+        Ui.Run(Sub()
+                   Dim none As New Vendors
+                   none.Show()
+                   Ui.Answer("Yes")
+                   none.btnDelete.PerformClick()
+               End Sub)
+        Assert.Equal(3, Ui.Messages.Count)
+        Ui.Messages.Clear()
         Db.Exec("INSERT INTO tblVendor (VendorID, VName, City) VALUES ('B2', 'Beta', 'Ogdenville')")
         Ui.Run(Sub()
                    Dim frm As New Vendors
@@ -69,6 +86,12 @@ Public Class UpkeepTests
                    frm.btnUpdate.PerformClick()
                    Assert.Equal(1L, Db.Scalar("SELECT COUNT(*) FROM tblVendor WHERE VendorID = 'V1' AND VName = 'Acme' AND City = 'Shelbyville' AND AccountNum = 'A-7'"))
                    Assert.Equal(2L, Db.Scalar("SELECT COUNT(*) FROM tblVendor"))
+                   ' An update whose insert fails keeps the vendor as it was
+                   Db.Exec("CREATE TRIGGER Refused BEFORE INSERT ON tblVendor WHEN NEW.City = 'Bad' BEGIN SELECT RAISE(ABORT, 'refused'); END")
+                   frm.cmbVendors.SelectedIndex = 1
+                   frm.txtCity.Text = "Bad"
+                   frm.btnUpdate.PerformClick()
+                   Assert.Equal(1L, Db.Scalar("SELECT COUNT(*) FROM tblVendor WHERE VendorID = 'V1' AND City = 'Shelbyville'"))
                    ' Delete answered No keeps the vendor, Yes removes it
                    frm.cmbVendors.SelectedIndex = 1
                    frm.btnDelete.PerformClick()
@@ -78,7 +101,7 @@ Public Class UpkeepTests
                    frm.btnDelete.PerformClick()
                End Sub)
         Assert.Equal({"Vendor successfully added", "Vendor ID already exists.  Please enter a different Vendor ID", "Vendor successfully updated",
-                      "Are you sure you want to delete this vendor?", "Are you sure you want to delete this vendor?"}, Ui.Messages)
+                      "Error updating database.  Please contact support with the following error" & vbCrLf & vbCrLf & "Abort due to constraint violation" & vbCrLf & "refused", "Are you sure you want to delete this vendor?", "Are you sure you want to delete this vendor?"}, Ui.Messages)
         Assert.Equal("B2", Db.Scalar("SELECT group_concat(VendorID) FROM tblVendor"))
     End Sub
 
@@ -119,6 +142,7 @@ Public Class UpkeepTests
         If Remote.Elsewhere(Me) Then Return
         SeedLists()
         Db.AddProduct("200", "Book", 10D, 5, 0)
+        Db.Exec("UPDATE tblProduct SET Taxable = NULL WHERE ProdId = '200'")
         Db.Exec("UPDATE tblSettings SET SelCategory = 0")
         Ui.Run(Sub()
                    Dim frm As New Inventory
@@ -129,17 +153,26 @@ Public Class UpkeepTests
                    frm.cmbCategory.SelectedIndex = -1
                    frm.btnEdit.PerformClick()
                    Assert.Equal(1L, Db.Scalar("SELECT COUNT(*) FROM tblProduct WHERE ProdId = '100' AND Description = 'Ball' AND Category = '' AND Department = 'Main' AND VendorID = 'V1' AND Price = 3 AND Qty = 10 AND Taxable = 1"))
-                   ' SelVendor Yes: an edit without a vendor is refused
+                   ' An edit whose vendor has no row any more is refused, and the product kept
+                   Search(frm, "100")
+                   frm.txtPrice.Text = "4"
+                   Db.Exec("UPDATE tblVendor SET VName = 'Acme Inc'")
+                   frm.btnEdit.PerformClick()
+                   Db.Exec("UPDATE tblVendor SET VName = 'Acme'")
+                   ' SelVendor Yes: an edit without a vendor is refused, and the product kept
                    Search(frm, "100")
                    frm.cmbVendor.SelectedIndex = -1
                    frm.btnEdit.PerformClick()
+                   Assert.Equal(1L, Db.Scalar("SELECT COUNT(*) FROM tblProduct WHERE ProdId = '100' AND Price = 3"))
+                   ' No taxable value on file reads as not taxable
                    Search(frm, "200")
+                   Assert.False(frm.chkTaxable.Checked)
                    frm.btnDelete.PerformClick()
                    Assert.Equal(1L, Db.Scalar("SELECT COUNT(*) FROM tblProduct WHERE ProdId = '200'"))
                    Ui.Answer("Yes")
                    frm.btnDelete.PerformClick()
                End Sub)
-        Assert.Equal({"Item successfully updated", "Please select a vendor from the list", "Are you sure that you want to delete this item?",
+        Assert.Equal({"Item successfully updated", "Error updating database." & vbCrLf & vbCrLf & "Please contact technical support", "Please select a vendor from the list", "Are you sure that you want to delete this item?",
                       "Are you sure that you want to delete this item?", "Item successfully deleted"}, Ui.Messages)
         Assert.Equal(0L, Db.Scalar("SELECT COUNT(*) FROM tblProduct WHERE ProdId = '200'"))
     End Sub
@@ -172,9 +205,17 @@ Public Class UpkeepTests
                    frm.txtQty.Text = "1"
                    frm.txtPrice.Text = "1"
                    frm.btnAdd.PerformClick()
+                   ' A vendor whose row is gone since the list was filled is refused
+                   Db.Exec("UPDATE tblVendor SET VName = 'Acme Inc'")
+                   frm.txtProdId.Text = "300"
+                   frm.cmbCategory.SelectedIndex = 0
+                   frm.cmbDepartment.SelectedIndex = 0
+                   frm.cmbVendor.SelectedIndex = 0
+                   frm.btnAdd.PerformClick()
                End Sub)
         Assert.Equal({"You must first add a VENDOR to the database." & vbCrLf & vbCrLf & "Please use the DATA menu to add a vendor", "Item successfully added",
-                      "Product ID already exists.  Please use a different Product ID"}, Ui.Messages)
+                      "Product ID already exists.  Please use a different Product ID", "Error updating database." & vbCrLf & vbCrLf & "Please contact technical support"}, Ui.Messages)
+        Assert.Equal(0L, Db.Scalar("SELECT COUNT(*) FROM tblProduct WHERE ProdId = '300'"))
         Assert.Equal(1L, Db.Scalar("SELECT COUNT(*) FROM tblProduct WHERE ProdId = '200' AND Description = 'Book' AND Category = 'Toys' AND Department = 'Main' AND VendorID = 'V1' AND Price = 10 AND Qty = 5 AND Taxable = 0"))
         Assert.Equal(1L, Db.Scalar("SELECT COUNT(*) FROM tblProduct WHERE ProdId = '100'"))
         Assert.Equal(10L, Db.Scalar("SELECT Qty FROM tblProduct WHERE ProdId = '100'"))
@@ -212,15 +253,35 @@ Public Class UpkeepTests
                    frm.chkAdmin.Checked = False
                    frm.btnEdit.PerformClick()
                    Assert.Equal(1L, Db.Scalar("SELECT Level FROM tblEmployee WHERE EmpId = 'e1'"))
+                   ' A changed ID replaces the picked employee
+                   frm.cmbEmployee.SelectedIndex = 1
+                   frm.txtEmpId.Text = "e2"
+                   frm.btnEdit.PerformClick()
+                   Assert.Equal("e2", Db.Scalar("SELECT group_concat(EmpId) FROM tblEmployee WHERE Name = 'Eddie'"))
+                   ' An edit whose insert fails keeps the employee
+                   Db.Exec("CREATE TRIGGER Refused BEFORE INSERT ON tblEmployee WHEN NEW.Name = 'Bad' BEGIN SELECT RAISE(ABORT, 'refused'); END")
+                   frm.cmbEmployee.SelectedIndex = 1
+                   frm.txtName.Text = "Bad"
+                   frm.btnEdit.PerformClick()
+                   Assert.Equal(1L, Db.Scalar("SELECT COUNT(*) FROM tblEmployee WHERE EmpId = 'e2' AND Name = 'Eddie'"))
                    frm.cmbEmployee.SelectedIndex = 1
                    frm.btnDelete.PerformClick()
                    Assert.Equal(2L, Db.Scalar("SELECT COUNT(*) FROM tblEmployee"))
                    Ui.Answer("Yes")
                    frm.btnDelete.PerformClick()
+                   ' A clerk added after an administrator is a clerk, and a password is kept as typed
+                   frm.txtEmpId.Text = "a3"
+                   frm.chkAdmin.Checked = True
+                   frm.btnAdd.PerformClick()
+                   frm.txtEmpId.Text = "c4"
+                   frm.txtPassword.Text = "it's"
+                   frm.btnAdd.PerformClick()
                End Sub)
         Assert.Equal({"You do not have authorization to view employee information", "Employee added successfuly", "Employee ID is already taken.", "Employee information successfully edited", "Employee information successfully edited",
-                      "Are you sure you want to delete this employee?", "Are you sure you want to delete this employee?", "Employee successfully deleted"}, Ui.Messages)
-        Assert.Equal("admin", Db.Scalar("SELECT group_concat(EmpId) FROM tblEmployee"))
+                      "Employee information successfully edited", "Error editing employee information" & vbCrLf & "Please contact technical support" & vbCrLf & "Abort due to constraint violation" & vbCrLf & "refused",
+                      "Are you sure you want to delete this employee?", "Are you sure you want to delete this employee?", "Employee successfully deleted", "Employee added successfuly", "Employee added successfuly"}, Ui.Messages)
+        Assert.Equal("admin 3,a3 3,c4 1", Db.Scalar("SELECT group_concat(EmpId || ' ' || Level) FROM tblEmployee"))
+        Assert.Equal("it's", Db.Scalar("SELECT Password FROM tblEmployee WHERE EmpId = 'c4'"))
     End Sub
 
     <Fact>
@@ -228,6 +289,7 @@ Public Class UpkeepTests
         If Remote.Elsewhere(Me) Then Return
         Db.AddProduct("100", "Ball", 2.5D, 10, 1)
         Db.AddProduct("0123456789012", "Kite", 7D, 3, 1)
+        Db.Exec("INSERT INTO tblProduct (ProdId, Price, Qty) VALUES ('300', 1, 1)")
         Dim shown As New List(Of String)
         Dim read As Action(Of PluPrice) = Sub(f)
                                               Dim s = f.lstPlu.Items(0).SubItems
@@ -240,6 +302,9 @@ Public Class UpkeepTests
                    frm.txtItemNum.Text = "999"
                    frm.btnOk.PerformClick()
                    Assert.True(frm.Visible)
+                   ' A row with no description is reported, and the next lookup still opens the connection
+                   frm.txtItemNum.Text = "300"
+                   frm.btnOk.PerformClick()
                    Ui.OnForm(read)
                    frm.txtItemNum.Text = "100"
                    frm.btnOk.PerformClick()
@@ -251,6 +316,7 @@ Public Class UpkeepTests
                    scan.txtItemNum.Text = "0123456789012"
                End Sub)
         Assert.Equal({"100|Ball|2.5|10", "0123456789012|Kite|7|3"}, shown)
-        Assert.Equal({"Item not found in database"}, Ui.Messages)
+        Assert.Equal(2, Ui.Messages.Count)
+        Assert.Equal("Item not found in database", Ui.Messages(0))
     End Sub
 End Class
