@@ -186,13 +186,11 @@ Module Module1
                     Dim getupdateform As New UpdateAvailable()
                     getupdateform.ShowDialog()
                     getupdateform.Dispose()
-                    Dim sversion As String
-                    sversion = "standard"
                     Try
                         SqlCommand.CommandText = "SELECT * FROM DB_127627.dbo.Software WHERE Product = @Product AND Version = @Version"
                         SqlCommand.Parameters.Clear()
                         SqlCommand.Parameters.AddWithValue("@Product", Application.ProductName)
-                        SqlCommand.Parameters.AddWithValue("@Version", sversion)
+                        SqlCommand.Parameters.AddWithValue("@Version", strVersion)
                         SqlConn.Open()
                         SqlCommand.Connection = SqlConn
                         SqlReader = SqlCommand.ExecuteReader()
